@@ -1,0 +1,169 @@
+' Runs the program's forms for the tests on one UI thread with a message loop, answers its message
+' boxes, feeds barcodes to the scanner stand-in through standard input, and lays out the device
+' folders as the README's start does.
+Imports System.Collections.Concurrent
+Imports System.Reflection
+Imports System.Runtime.ExceptionServices
+Imports System.Threading
+Imports Mono.Data.Sqlite
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Friend Module Device
+    Friend Const DeviceFolder As String = "/Program Files/EPAD_STUDIO/"
+    Friend Const DocumentsFolder As String = "/My Documents/"
+
+    ''' <summary>The text of every message box shown since Start, in order.</summary>
+    Friend ReadOnly Shown As New List(Of String)
+    Private ReadOnly mqueAnswers As New Queue(Of DialogResult)
+    Private ReadOnly mscnInput As New ScanInput
+    Private mfrmHost As Form
+
+    ''' <summary>Runs the step on the UI thread and throws here what it threw there.</summary>
+    Friend Sub Ui(ByVal actStep As Action)
+        If mfrmHost Is Nothing Then StartUiThread()
+        Dim exThrown As ExceptionDispatchInfo = Nothing
+        mfrmHost.Invoke(New MethodInvoker(
+            Sub()
+                Try
+                    actStep()
+                Catch ex As Exception
+                    exThrown = ExceptionDispatchInfo.Capture(ex)
+                End Try
+            End Sub))
+        If exThrown IsNot Nothing Then exThrown.Throw()
+    End Sub
+
+    Private Sub StartUiThread()
+        Console.SetIn(mscnInput)
+        Dim evtReady As New ManualResetEvent(False)
+        Dim thdUi As New Thread(
+            Sub()
+                mfrmHost = New Form
+                Dim intHandle As IntPtr = mfrmHost.Handle
+                Dim tmrAnswer As New System.Windows.Forms.Timer With {.Interval = 50}
+                AddHandler tmrAnswer.Tick, AddressOf AnswerOpenBoxes
+                tmrAnswer.Start()
+                evtReady.Set()
+                Application.Run()
+            End Sub)
+        thdUi.IsBackground = True
+        thdUi.SetApartmentState(ApartmentState.STA)
+        thdUi.Start()
+        evtReady.WaitOne()
+    End Sub
+
+    ''' <summary>Answers each open message box with the next queued answer, else Yes.</summary>
+    Private Sub AnswerOpenBoxes(ByVal sender As Object, ByVal e As EventArgs)
+        For Each frmOpen As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If frmOpen.GetType().Name = "MessageBoxForm" AndAlso frmOpen.Visible Then
+                Shown.Add(CStr(frmOpen.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frmOpen)))
+                frmOpen.DialogResult = If(mqueAnswers.Count > 0, mqueAnswers.Dequeue(), DialogResult.Yes)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Queues the answers for the next message boxes.</summary>
+    Friend Sub Answer(ByVal ParamArray dlgAnswers() As DialogResult)
+        For Each dlgAnswer As DialogResult In dlgAnswers
+            mqueAnswers.Enqueue(dlgAnswer)
+        Next
+    End Sub
+
+    ''' <summary>Starts the program afresh: closes its screens, resets what it holds, lays out a
+    ''' new database and the host's lists, and shows the menu. Runs on the UI thread.</summary>
+    Friend Sub Start(Optional ByVal strSettingsChange As String = "")
+        ExitDecision = True
+        For Each frmOpen As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If frmOpen IsNot mfrmHost Then frmOpen.Dispose()
+        Next
+        ExitDecision = False
+        InboundSummary = Nothing
+        OutBoundSummary = Nothing
+        PalletSummary = Nothing
+        typG = Nothing
+        ItemData = Nothing
+        TempScandata = Nothing
+        ReadyForTransfer = False
+        mqueAnswers.Clear()
+
+        Directory.CreateDirectory(DeviceFolder)
+        Directory.CreateDirectory(DocumentsFolder)
+        Directory.CreateDirectory("/Application Data")
+        File.Delete(DeviceFolder & "DB_Studio.sdf")
+        Dim strRoot As String = RepositoryRoot()
+        Execute(File.ReadAllText(Path.Combine(strRoot, "src/DB_Studio.sql")) & strSettingsChange, True)
+        For Each strList As String In Directory.GetFiles(Path.Combine(strRoot, "stubs/host"))
+            File.Copy(strList, DeviceFolder & Path.GetFileName(strList), True)
+        Next
+        Shown.Clear()
+        App.Forms.Form1.Show()
+    End Sub
+
+    Private Function RepositoryRoot() As String
+        Dim strFolder As String = AppDomain.CurrentDomain.BaseDirectory
+        While Not File.Exists(Path.Combine(strFolder, "src/DB_Studio.sql"))
+            strFolder = Path.GetDirectoryName(strFolder.TrimEnd("/"c))
+        End While
+        Return strFolder
+    End Function
+
+    ''' <summary>Runs SQL on the device database; the file is made when blnCreate is set.</summary>
+    Friend Sub Execute(ByVal strSql As String, Optional ByVal blnCreate As Boolean = False)
+        Using cnDevice As New SqliteConnection("Data Source=" & DeviceFolder & "DB_Studio.sdf;FailIfMissing=" & (Not blnCreate))
+            cnDevice.Open()
+            Using cmdSql As New SqliteCommand(strSql, cnDevice)
+                cmdSql.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>The rows of a query, each as its columns joined by "|".</summary>
+    Friend Function Rows(ByVal strSql As String) As List(Of String)
+        Dim lstRows As New List(Of String)
+        Using cnDevice As New SqliteConnection("Data Source=" & DeviceFolder & "DB_Studio.sdf;FailIfMissing=True")
+            cnDevice.Open()
+            Using drRows As SqliteDataReader = New SqliteCommand(strSql, cnDevice).ExecuteReader()
+                While drRows.Read()
+                    Dim objValues(drRows.FieldCount - 1) As Object
+                    drRows.GetValues(objValues)
+                    lstRows.Add(String.Join("|", objValues))
+                End While
+            End Using
+        End Using
+        Return lstRows
+    End Function
+
+    ''' <summary>One barcode on the program's standard input; returns once the scanner stand-in
+    ''' has handed it on and the UI thread has run it. Runs on the UI thread.</summary>
+    Friend Sub Scan(ByVal strBarcode As String)
+        mscnInput.Feed(strBarcode)
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Clicks the button as a person would; it must be visible and enabled.</summary>
+    Friend Sub Click(ByVal cmdButton As Button)
+        Assert.True(cmdButton.Visible AndAlso cmdButton.Enabled, cmdButton.Name & " can't be clicked")
+        cmdButton.PerformClick()
+    End Sub
+
+    ''' <summary>Standard input whose lines the tests write.</summary>
+    Private Class ScanInput
+        Inherits TextReader
+
+        Private ReadOnly mqueLines As New BlockingCollection(Of String)
+        Private ReadOnly mevtAsked As New AutoResetEvent(False)
+
+        Friend Sub Feed(ByVal strLine As String)
+            mevtAsked.Reset()
+            mqueLines.Add(strLine)
+            ' The reader asks for the next line only after it has posted this one.
+            Assert.True(mevtAsked.WaitOne(5000), "the scanner stand-in did not take the barcode")
+        End Sub
+
+        Public Overrides Function ReadLine() As String
+            mevtAsked.Set()
+            Return mqueLines.Take()
+        End Function
+    End Class
+End Module
