@@ -132,6 +132,7 @@ Public Class frmMainInBound
     End Sub
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        UpdateInboundDatabase()
         Initialize_frmMainInBound()
 
     End Sub

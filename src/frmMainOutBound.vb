@@ -148,6 +148,7 @@ Public Class frmMainOutBound
 
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        UpdateOutBoundDatabase()
         Initialize_frmMainOutBound()
     End Sub
 

@@ -133,6 +133,7 @@ Public Class frmMainPallet
     End Sub
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        UpdatePalletDatabase()
         Initialize_frmMainPallet()
     End Sub
 

@@ -72,6 +72,7 @@ Public Class frmMainStoreScan
     Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         'Used for starting new session w/driver.
+        GetMasterFBill()
 
         Initialize_frmMainStoreScan()
 

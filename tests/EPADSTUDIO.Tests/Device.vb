@@ -16,6 +16,8 @@ Friend Module Device
     ''' <summary>The text of every message box shown since Start, in order.</summary>
     Friend ReadOnly Shown As New List(Of String)
     Private ReadOnly mqueAnswers As New Queue(Of DialogResult)
+    Private ReadOnly mqueSteps As New Queue(Of KeyValuePair(Of String, Action(Of Form)))
+    Private mexStep As ExceptionDispatchInfo
     Private ReadOnly mscnInput As New ScanInput
     Private mfrmHost As Form
 
@@ -31,7 +33,10 @@ Friend Module Device
                     exThrown = ExceptionDispatchInfo.Capture(ex)
                 End Try
             End Sub))
+        If exThrown Is Nothing Then exThrown = mexStep
+        mexStep = Nothing
         If exThrown IsNot Nothing Then exThrown.Throw()
+        Assert.True(mqueSteps.Count = 0, "a screen the test waited for was not shown")
     End Sub
 
     Private Sub StartUiThread()
@@ -59,8 +64,27 @@ Friend Module Device
             If frmOpen.GetType().Name = "MessageBoxForm" AndAlso frmOpen.Visible Then
                 Shown.Add(CStr(frmOpen.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frmOpen)))
                 frmOpen.DialogResult = If(mqueAnswers.Count > 0, mqueAnswers.Dequeue(), DialogResult.Yes)
+            ElseIf mqueSteps.Count > 0 AndAlso frmOpen.Visible AndAlso frmOpen.GetType().Name = mqueSteps.Peek().Key Then
+                ' Posted, so that the step runs outside Tick and the timer goes on in its dialogs.
+                Dim actStep As Action(Of Form) = mqueSteps.Dequeue().Value
+                mfrmHost.BeginInvoke(New MethodInvoker(
+                    Sub()
+                        Try
+                            actStep(frmOpen)
+                        Catch ex As Exception
+                            mexStep = ExceptionDispatchInfo.Capture(ex)
+                            mqueSteps.Clear()
+                            frmOpen.Close()
+                        End Try
+                    End Sub))
             End If
         Next
+    End Sub
+
+    ''' <summary>Queues a step to run on the next screen of that form type when it is shown, as in
+    ''' a dialog, whose ShowDialog holds up the step that opened it.</summary>
+    Friend Sub OnShown(ByVal strFormType As String, ByVal actStep As Action(Of Form))
+        mqueSteps.Enqueue(New KeyValuePair(Of String, Action(Of Form))(strFormType, actStep))
     End Sub
 
     ''' <summary>Queues the answers for the next message boxes.</summary>
@@ -86,6 +110,7 @@ Friend Module Device
         TempScandata = Nothing
         ReadyForTransfer = False
         mqueAnswers.Clear()
+        mqueSteps.Clear()
 
         Directory.CreateDirectory(DeviceFolder)
         Directory.CreateDirectory(DocumentsFolder)
@@ -166,4 +191,22 @@ Friend Module Device
             Return mqueLines.Take()
         End Function
     End Class
+End Module
+
+Friend Module StoreScanSteps
+    ''' <summary>Queues the Scan Freight Bill step: initials AB, one helper, bill FB1, the store and
+    ''' the total typed, then O.K.</summary>
+    Friend Sub OpenBill(ByVal strStore As String, ByVal intTotal As Integer, Optional ByVal strHelpers As String = "1")
+        OnShown("frmFreightStorescan",
+                Sub(frm)
+                    With DirectCast(frm, frmFreightStorescan)
+                        .txtInitials.Text = "AB"
+                        .txtHelpers.Text = strHelpers
+                        .txtFreightBill.Text = "FB1"
+                        .txtTotalItems.Text = CStr(intTotal)
+                        .txtStore.Text = strStore
+                        Click(.cmdOK)
+                    End With
+                End Sub)
+    End Sub
 End Module
