@@ -41,7 +41,7 @@ Public Class frmMainInBound
 
     End Sub
 
-    Private Sub frmMain_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.GotFocus
+    Private Sub frmMain_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.GotFocus, MyBase.VisibleChanged
         Me.Left = CInt((Screen.PrimaryScreen.WorkingArea.Width - Me.Width) / 2)
         Me.Top = CInt((Screen.PrimaryScreen.WorkingArea.Height - Me.Height) / 2)
         cmdExit.Focus()

@@ -126,7 +126,7 @@ Public Class frmMainOutBound
         Initialize_frmMainOutBound()
 
     End Sub
-    Private Sub frmMain_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+    Private Sub frmMain_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus, Me.VisibleChanged
         ' Centers the form in the working area. For example, a 240-wide area and a 200-wide form
         ' give Left = 20.
         Me.Left = CInt((Screen.PrimaryScreen.WorkingArea.Width - Me.Width) / 2)

@@ -63,7 +63,7 @@ Public Class frmMainPallet
         ExitDecision = True
     End Sub
 
-    Private Sub frmMainPallet_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+    Private Sub frmMainPallet_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus, Me.VisibleChanged
 
         Initialize_frmMainPallet()
 

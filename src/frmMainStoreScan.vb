@@ -57,7 +57,7 @@ Public Class frmMainStoreScan
 
     End Sub
 
-    Private Sub frmMain_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+    Private Sub frmMain_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated, MyBase.VisibleChanged, MyBase.EnabledChanged
 
         ' Exactly one of the two scan buttons is enabled: freight first, then items once a bill is
         ' set.
@@ -76,8 +76,9 @@ Public Class frmMainStoreScan
 
         Initialize_frmMainStoreScan()
 
-        ' Activated also fires each time this form returns from a dialog or from Back, so the
-        ' buttons below are re-evaluated after every change to the session.
+        ' Activated, and VisibleChanged and EnabledChanged where Activated does not fire, run it each
+        ' time this form returns from a dialog or from Back, so the buttons are re-evaluated after
+        ' every change to the session.
         AddHandler Me.Activated, AddressOf frmMain_Activated
 
     End Sub

@@ -10,10 +10,10 @@ Public Class frmSettings
     Dim RowCount As Integer = 0
 
     ''' <summary>
-    ''' Runs each time the form regains focus, so any unsaved text in txtItem and txtGroup and the
+    ''' Runs each time the form is shown or regains focus, so any unsaved text in txtItem and txtGroup and the
     ''' Edit box state are replaced with the current global values.
     ''' </summary>
-    Private Sub frmSettings_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+    Private Sub frmSettings_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus, Me.VisibleChanged
 
         Initialize_Settings()
         Me.txtItem.Text = intBarcodeLength.ToString

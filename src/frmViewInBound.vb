@@ -169,10 +169,10 @@ Public Class frmViewInBound
     End Sub
 
     ''' <summary>
-    ''' The list is rebuilt from ItemData each time the form gets focus, so deletions not yet
+    ''' The list is rebuilt from ItemData each time the form is shown or gets focus, so deletions not yet
     ''' confirmed with O.K. are dropped.
     ''' </summary>
-    Private Sub frmView_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+    Private Sub frmView_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus, Me.VisibleChanged
         'PURPOSE:       Allows the user to view the overs on inbound
         Dim ir As Integer
         Try

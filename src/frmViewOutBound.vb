@@ -27,7 +27,7 @@ Public Class frmViewOutBound
 
     End Sub
 
-    Private Sub frmView_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.GotFocus
+    Private Sub frmView_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.GotFocus, MyBase.VisibleChanged
         Try
             cmdOK.Enabled = False
             cmdDelete.Enabled = False

@@ -206,10 +206,10 @@ Public Class frmViewPallet
     End Sub
 
     ''' <summary>
-    ''' Every time the form gets focus, the list is rebuilt from ItemData. Removals not yet saved
+    ''' Every time the form is shown or gets focus, the list is rebuilt from ItemData. Removals not yet saved
     ''' with O.K. are replaced by the full list.
     ''' </summary>
-    Private Sub frmView_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+    Private Sub frmView_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus, Me.VisibleChanged
         '***********************************************************************
         'Desc: Got Focus event - set button & label info
         '

@@ -6,9 +6,9 @@ Imports System.Data.SqlServerCe
 Public Class frmViewShortInbound
 
     ''' <summary>
-    ''' No Handles clause is attached here; the body is the same as the Load handler.
+    ''' Runs each time the form is shown or hidden; the body is the same as the Load handler.
     ''' </summary>
-    Private Sub lstView_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lstView_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         'PURPOSE:       Allows the user to view the shorts on inbound
         Dim intList As Integer
         Dim cmdInBound As SqlCeCommand

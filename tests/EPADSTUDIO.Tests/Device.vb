@@ -33,7 +33,8 @@ Friend Module Device
                     exThrown = ExceptionDispatchInfo.Capture(ex)
                 End Try
             End Sub))
-        If exThrown Is Nothing Then exThrown = mexStep
+        ' A step that failed in a dialog comes first, as what followed it fails for that.
+        If mexStep IsNot Nothing Then exThrown = mexStep
         mexStep = Nothing
         If exThrown IsNot Nothing Then exThrown.Throw()
         Assert.True(mqueSteps.Count = 0, "a screen the test waited for was not shown")
@@ -209,4 +210,42 @@ Friend Module StoreScanSteps
                     End With
                 End Sub)
     End Sub
+End Module
+
+Friend Module ModuleSteps
+    ''' <summary>From the menu into InBound's Scan Items, with user U1, trailer T1 and seal S1.</summary>
+    Friend Sub EnterInBoundScan()
+        Click(App.Forms.Form1.cmdInBound)
+        Click(App.Forms.frmMainInBound.cmdScan)
+        With App.Forms.frmScanInBound
+            .txtUser.Text = "U1"
+            .txtTrailer.Text = "T1"
+            .txtSeal.Text = "S1"
+        End With
+    End Sub
+
+    ''' <summary>From the menu into OutBound's Scan Items, with user U1 and the store.</summary>
+    Friend Sub EnterOutBoundScan(ByVal strStore As String)
+        Click(App.Forms.Form1.cmdOutBound)
+        Click(App.Forms.frmMainOutBound.cmdScan)
+        App.Forms.frmScanOutBound.txtUser.Text = "U1"
+        App.Forms.frmScanOutBound.txtStore.Text = strStore
+    End Sub
+
+    ''' <summary>From Pallet's menu into Scan Items, with user U1 and the store.</summary>
+    Friend Sub EnterPalletScan(ByVal strStore As String)
+        Click(App.Forms.frmMainPallet.cmdScan)
+        App.Forms.frmScanPallet.txtUser.Text = "U1"
+        App.Forms.frmScanPallet.txtStore.Text = strStore
+    End Sub
+
+    ''' <summary>Types the item into Last Scan and enters it with the ">" button.</summary>
+    Friend Sub EnterPalletItem(ByVal strItem As String)
+        App.Forms.frmScanPallet.txtLastScan.Text = strItem
+        Click(App.Forms.frmScanPallet.cmdEnter)
+    End Sub
+
+    Friend Function Listed(ByVal lstView As ListBox) As String()
+        Return lstView.Items.Cast(Of Object).Select(Function(objItem) CStr(objItem)).ToArray()
+    End Function
 End Module
