@@ -71,10 +71,9 @@ Module ModGlobalVariables
         Public strInitDrv As String
         Public strInitMgr As String
         ''' <summary>
-        ''' Byte holds only 0 to 255, while the matching field in udtTempFBRecord and udtGlobals is
-        ''' Integer, so copying a larger count here overflows.
+        ''' Integer, as the matching field in udtTempFBRecord and udtGlobals.
         ''' </summary>
-        Public intQtyHelp As Byte
+        Public intQtyHelp As Integer
         Public strSignature As String
     End Structure
 
@@ -128,8 +127,7 @@ Module ModGlobalVariables
         Public dtmScan As DateTime
         Public strScan As String
         ''' <summary>
-        ''' The view screen does not write this field, so its save resets it to Nothing for every
-        ''' entry.
+        ''' OK or OVER. The view screen's save carries it over from the scan of the same item.
         ''' </summary>
         Public strStatus As String
     End Structure

@@ -18,7 +18,7 @@ Public Class frmSettings
         Initialize_Settings()
         Me.txtItem.Text = intBarcodeLength.ToString
         Me.txtGroup.Text = intGroupLength.ToString
-        Me.chkEdit.CheckState = blnEditEnable
+        Me.chkEdit.Checked = blnEditEnable
 
     End Sub
 
@@ -26,9 +26,9 @@ Public Class frmSettings
 
         Initialize_Settings()
         Me.txtItem.Text = intBarcodeLength.ToString
-        Me.chkEdit.CheckState = blnEditEnable
-        Me.chkValidate.CheckState = blnOBValidate
-        Me.chkValidateSD.CheckState = blnSDValidate
+        Me.chkEdit.Checked = blnEditEnable
+        Me.chkValidate.Checked = blnOBValidate
+        Me.chkValidateSD.Checked = blnSDValidate
 
     End Sub
 

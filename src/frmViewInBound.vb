@@ -7,8 +7,6 @@ Public Class frmViewInBound
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
         'PURPOSE:       Allows the user to make changes in the overs on inbound. If User select "O.K" the program will keep the changes if and only if the user press on "CANCEL"
         '               the changes will be discarded
-        Dim i As Integer
-        Dim Str As String
         Dim J As Integer
         Dim strMsg As String
         Dim intTempIndex As Integer
@@ -23,40 +21,35 @@ Public Class frmViewInBound
 
             strMsg = "Start TempArray Manipulation"
 
-            ' The arrays are used from index 1, so slot 0 stays empty; three list entries give
-            ' ReDim (3), with slots 1 to 3 used.
-            ReDim TempInBoundData(Me.lstView.Items.Count)
+            ' The arrays are used from index 1, so slot 0 stays empty; the copy keeps at most every
+            ' scan and is cut to the kept ones below.
+            ReDim TempInBoundData(ItemData.GetUpperBound(0))
 
             intTempIndex = 1
 
-            For i = 1 To lstView.Items.Count
-                strMsg = "Start i Array Manipulation -- " & i
-                Str = lstView.Items.Item(i - 1)
+            For J = 1 To ItemData.GetUpperBound(0)
+                strMsg = "Start j Array Manipulation -- " & J
+                ' Matched items are not listed here and are kept; an over item is kept while the
+                ' list, which shows "scan    store", still holds it.
+                If ItemData(J).strItemMatch.Trim.ToUpper <> "O" Or lstView.Items.Contains(ItemData(J).strScanData & "    " & ItemData(J).strStore) Then
+                    TempInBoundData(intTempIndex).strScanData = ItemData(J).strScanData
+                    TempInBoundData(intTempIndex).strUser = ItemData(J).strUser
+                    TempInBoundData(intTempIndex).strTrailer = ItemData(J).strTrailer
+                    TempInBoundData(intTempIndex).strSeal = ItemData(J).strSeal
+                    TempInBoundData(intTempIndex).intType = ItemData(J).intType
+                    TempInBoundData(intTempIndex).strGroup = ItemData(J).strGroup
+                    TempInBoundData(intTempIndex).intStatus = ItemData(J).intStatus
+                    TempInBoundData(intTempIndex).DatetimeScan = ItemData(J).DatetimeScan
+                    TempInBoundData(intTempIndex).IntSrItemNum = ItemData(J).IntSrItemNum
+                    TempInBoundData(intTempIndex).strItemMatch = ItemData(J).strItemMatch
+                    TempInBoundData(intTempIndex).strStore = ItemData(J).strStore
 
-                ' Only the first record with the same scan data is copied, so duplicates in
-                ' ItemData collapse to one.
-                For J = 1 To ItemData.GetUpperBound(0)
-                    strMsg = "Start j Array Manipulation -- " & i & " " & J
-                    If ItemData(J).strScanData = Str Then
-                        TempInBoundData(intTempIndex).strScanData = ItemData(J).strScanData
-                        TempInBoundData(intTempIndex).strUser = ItemData(J).strUser
-                        TempInBoundData(intTempIndex).strTrailer = ItemData(J).strTrailer
-                        TempInBoundData(intTempIndex).strSeal = ItemData(J).strSeal
-                        TempInBoundData(intTempIndex).intType = ItemData(J).intType
-                        TempInBoundData(intTempIndex).strGroup = ItemData(J).strGroup
-                        TempInBoundData(intTempIndex).intStatus = ItemData(J).intStatus
-                        TempInBoundData(intTempIndex).DatetimeScan = ItemData(J).DatetimeScan
-                        TempInBoundData(intTempIndex).IntSrItemNum = ItemData(J).IntSrItemNum
+                    intTempIndex += 1
+                End If
+            Next J
 
-                        ' The index moves only on a match, so a list entry with no matching record
-                        ' leaves a trailing slot empty.
-                        intTempIndex += 1
-                        Exit For
-                    End If
-                Next J
-            Next i
-
-            ' TotalScan becomes the list count, including any slots left empty above.
+            ' TotalScan becomes the number of kept scans.
+            ReDim Preserve TempInBoundData(intTempIndex - 1)
             InboundSummary.TotalScan = TempInBoundData.GetUpperBound(0)
 
             ItemData = Nothing
@@ -64,8 +57,6 @@ Public Class frmViewInBound
 
             strMsg = "Dump"
 
-            ' Only these nine fields are carried over, so strItemMatch and strStore start empty in
-            ' the rebuilt records.
             For J = 1 To TempInBoundData.GetUpperBound(0)
                 ItemData(J).strScanData = TempInBoundData(J).strScanData
                 ItemData(J).strUser = TempInBoundData(J).strUser
@@ -76,6 +67,8 @@ Public Class frmViewInBound
                 ItemData(J).intStatus = TempInBoundData(J).intStatus
                 ItemData(J).DatetimeScan = TempInBoundData(J).DatetimeScan
                 ItemData(J).IntSrItemNum = TempInBoundData(J).IntSrItemNum
+                ItemData(J).strItemMatch = TempInBoundData(J).strItemMatch
+                ItemData(J).strStore = TempInBoundData(J).strStore
             Next J
 
             ' With O.K. and Edit disabled and Cancel shown as Done, the same changes cannot be

@@ -106,6 +106,8 @@ Public Class frmViewStoreScan
             ' example "Dump  " followed by the exception message.
             strSQL = "Array"
 
+            ' The scans as they stood, so that each kept scan keeps its status.
+            Dim typOldScan() As udtScan = typG.typScan
             typG.intQtyScan = lstView.Items.Count
             ' ReDim takes an upper bound, so this allocates intQtyScan + 1 entries and clears the
             ' old ones. Only indexes 0 to intQtyScan - 1 are filled below, so 3 items give 4 slots
@@ -117,6 +119,7 @@ Public Class frmViewStoreScan
                 ' back to Date here, so it must stay parseable in the device's current culture.
                 typG.typScan(intLocalScanCounter - 1).dtmScan = lstView.Items(intLocalScanCounter - 1).SubItems(1).Text
                 typG.typScan(intLocalScanCounter - 1).strScan = lstView.Items(intLocalScanCounter - 1).SubItems(0).Text
+                typG.typScan(intLocalScanCounter - 1).strStatus = Array.Find(typOldScan, Function(typOld) typOld.strScan = typG.typScan(intLocalScanCounter - 1).strScan).strStatus
             Next
 
             'This code changes the data in the database

@@ -61,7 +61,8 @@ Friend Module Device
 
     ''' <summary>Answers each open message box with the next queued answer, else Yes.</summary>
     Private Sub AnswerOpenBoxes(ByVal sender As Object, ByVal e As EventArgs)
-        For Each frmOpen As Form In Application.OpenForms.Cast(Of Form).ToList()
+        ' Newest first, so that a step meets the dialog just opened and not one that is closing.
+        For Each frmOpen As Form In Application.OpenForms.Cast(Of Form).Reverse().ToList()
             If frmOpen.GetType().Name = "MessageBoxForm" AndAlso frmOpen.Visible Then
                 Shown.Add(CStr(frmOpen.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frmOpen)))
                 frmOpen.DialogResult = If(mqueAnswers.Count > 0, mqueAnswers.Dequeue(), DialogResult.Yes)
@@ -207,6 +208,18 @@ Friend Module StoreScanSteps
                         .txtTotalItems.Text = CStr(intTotal)
                         .txtStore.Text = strStore
                         Click(.cmdOK)
+                    End With
+                End Sub)
+    End Sub
+
+    ''' <summary>Queues a step on the next Scan Items screen: initials MG, signature Sign, Finish.</summary>
+    Friend Sub FinishBill()
+        OnShown("frmScanStoreScan",
+                Sub(frm)
+                    With DirectCast(frm, frmScanStoreScan)
+                        .txtInitials.Text = "MG"
+                        .txtSign.Text = "Sign"
+                        Click(.cmdFinish)
                     End With
                 End Sub)
     End Sub
