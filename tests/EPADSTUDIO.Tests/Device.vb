@@ -97,8 +97,9 @@ Friend Module Device
     End Sub
 
     ''' <summary>Starts the program afresh: closes its screens, resets what it holds, lays out a
-    ''' new database and the host's lists, and shows the menu. Runs on the UI thread.</summary>
-    Friend Sub Start(Optional ByVal strSettingsChange As String = "")
+    ''' new database and the host's lists (kept on a restart), and shows the menu. Runs on the UI
+    ''' thread.</summary>
+    Friend Sub Start(Optional ByVal strSettingsChange As String = "", Optional ByVal blnRestart As Boolean = False)
         ExitDecision = True
         For Each frmOpen As Form In Application.OpenForms.Cast(Of Form).ToList()
             If frmOpen IsNot mfrmHost Then frmOpen.Dispose()
@@ -114,6 +115,11 @@ Friend Module Device
         mqueAnswers.Clear()
         mqueSteps.Clear()
 
+        Shown.Clear()
+        If blnRestart Then
+            App.Forms.Form1.Show()
+            Return
+        End If
         Directory.CreateDirectory(DeviceFolder)
         Directory.CreateDirectory(DocumentsFolder)
         Directory.CreateDirectory("/Application Data")
@@ -123,7 +129,6 @@ Friend Module Device
         For Each strList As String In Directory.GetFiles(Path.Combine(strRoot, "stubs/host"))
             File.Copy(strList, DeviceFolder & Path.GetFileName(strList), True)
         Next
-        Shown.Clear()
         App.Forms.Form1.Show()
     End Sub
 
