@@ -117,10 +117,8 @@ Public Class InBoundTests
                    Click(.cmdDeleteAll)
                    Assert.Equal(0, InboundSummary.TotalScan)
                    Assert.False(.cmdTransfer.Enabled)
-                   Click(.cmdScan)
-                   App.Forms.frmScanInBound.txtUser.Text = "U1"
-                   App.Forms.frmScanInBound.txtTrailer.Text = "T1"
-                   App.Forms.frmScanInBound.txtSeal.Text = "S1"
+                   Click(.cmdExit)
+                   EnterInBoundScan()
                    Scan("100002")
                    Click(App.Forms.frmScanInBound.cmdBack)
                    Answer(DialogResult.Yes, DialogResult.No)

@@ -6,14 +6,8 @@ Public Class MasterListTests
     Public Sub InBoundLoadsItsListAndKeepsAListedItemAsMatched()
         Ui(Sub()
                Start("INSERT INTO InBound VALUES ('999999', '0909');")
-               Click(App.Forms.Form1.cmdInBound)
+               EnterInBoundScan()
                Assert.Equal({"100001|0101", "100002|0101", "100003|0202"}, Rows("SELECT * FROM InBound"))
-               Click(App.Forms.frmMainInBound.cmdScan)
-               With App.Forms.frmScanInBound
-                   .txtUser.Text = "U1"
-                   .txtTrailer.Text = "T1"
-                   .txtSeal.Text = "S1"
-               End With
                Scan("100001")
                Assert.Empty(Shown)
                Assert.Equal("C", ItemData(1).strItemMatch)
@@ -25,13 +19,8 @@ Public Class MasterListTests
     Public Sub OutBoundLoadsItsListAndValidatesTheStore()
         Ui(Sub()
                Start("INSERT INTO OutBound VALUES ('999999', '0909');")
-               Click(App.Forms.Form1.cmdOutBound)
+               EnterOutBoundScan("0101")
                Assert.Equal({"200001|0101", "200002|0202", "200003|0202"}, Rows("SELECT * FROM OutBound"))
-               Click(App.Forms.frmMainOutBound.cmdScan)
-               With App.Forms.frmScanOutBound
-                   .txtUser.Text = "U1"
-                   .txtStore.Text = "0101"
-               End With
                Scan("200001")
                Scan("200002")
                Assert.Equal({"Wrong Store!"}, Shown)
@@ -46,13 +35,8 @@ Public Class MasterListTests
                Start("INSERT INTO Pallet VALUES ('999999', '0909');")
                Click(App.Forms.Form1.cmdPallet)
                Assert.Equal({"300001|0101", "300002|0202", "300003|0202"}, Rows("SELECT * FROM Pallet"))
-               Click(App.Forms.frmMainPallet.cmdScan)
-               With App.Forms.frmScanPallet
-                   .txtUser.Text = "U1"
-                   .txtStore.Text = "0101"
-                   .txtLastScan.Text = "300002"
-                   Click(.cmdEnter)
-               End With
+               EnterPalletScan("0101")
+               EnterPalletItem("300002")
                Assert.Equal({"Wrong Store!"}, Shown)
                Assert.Equal(0, PalletSummary.TotalScan)
            End Sub)
