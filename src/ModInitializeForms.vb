@@ -165,7 +165,8 @@ Module ModInitializeForms
             cnDBase.Close()
         Catch ex As Exception
             MessageBox.Show(ex.Message)
-            drTypeData.Close()
+            ' The reader is Nothing when the failure came before ExecuteReader.
+            If drTypeData IsNot Nothing Then drTypeData.Close()
             cnDBase.Close()
             Exit Sub
         End Try
@@ -398,6 +399,7 @@ Module ModInitializeForms
 			cnDBase.Dispose()
 
 		Catch ex As Exception
+			If sr IsNot Nothing Then sr.Close()
 			cnDBase.Close()
 			cnDBase.Dispose()
 			MsgBox(ex.ToString)
@@ -467,6 +469,7 @@ Module ModInitializeForms
             cnDBase.Dispose()
 
         Catch ex As Exception
+            If sr IsNot Nothing Then sr.Close()
             cnDBase.Close()
             cnDBase.Dispose()
             MsgBox(ex.ToString)
@@ -535,6 +538,7 @@ Module ModInitializeForms
             cnDBase.Dispose()
 
         Catch ex As Exception
+            If sr IsNot Nothing Then sr.Close()
             cnDBase.Close()
             cnDBase.Dispose()
             MsgBox(ex.ToString)
@@ -603,6 +607,7 @@ Module ModInitializeForms
             cnDBase.Dispose()
 
         Catch ex As Exception
+            If sr IsNot Nothing Then sr.Close()
             cnDBase.Close()
             cnDBase.Dispose()
             MsgBox(ex.ToString)

@@ -63,13 +63,13 @@ Public Class frmMainInBound
     End Sub
 
     Private Sub cmdTransfer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTransfer.Click
+        Dim filExport As TextWriter = Nothing
         Try
             Dim X As Integer
             If InboundSummary.TotalScan = 0 Then
                 MsgBox("No New Items Available For Transfer !")
                 Exit Sub
             Else
-                Dim filExport As TextWriter
                 ' CreateText replaces any earlier export file, so only the current batch goes to
                 ' the cradle.
                 filExport = File.CreateText("\My Documents\ePADIN.txt")
@@ -98,6 +98,7 @@ Public Class frmMainInBound
 
         Catch excep As Exception
             MsgBox(excep.Message)
+            If filExport IsNot Nothing Then filExport.Close()
         End Try
 
     End Sub

@@ -60,6 +60,7 @@ Public Class frmMainOutBound
     End Sub
 
     Private Sub cmdTransfer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTransfer.Click
+        Dim MyFile As System.IO.TextWriter = Nothing
         Try
             ' With no scans, focus goes to Back and no file is written.
             If OutBoundSummary.totalscan = 0 Then
@@ -72,7 +73,7 @@ Public Class frmMainOutBound
             Dim i As Integer
             ' CreateText overwrites an existing export, so each transfer replaces the previous
             ' file.
-            Dim MyFile As System.IO.TextWriter = System.IO.File.CreateText("\My Documents\ePADOUT.txt")
+            MyFile = System.IO.File.CreateText("\My Documents\ePADOUT.txt")
 
             ' Writes one line per scan, such as "user|store|scan|date|time|IntSrItemNum". The date
             ' and time formats follow the device's culture.
@@ -96,6 +97,7 @@ Public Class frmMainOutBound
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            If MyFile IsNot Nothing Then MyFile.Close()
 
         End Try
     End Sub

@@ -71,7 +71,7 @@ Public Class frmMainPallet
 
     Private Sub cmdTransfer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTransfer.Click
         Dim i As Integer
-        Dim outFile As IO.TextWriter
+        Dim outFile As IO.TextWriter = Nothing
 
         Try
 
@@ -106,6 +106,7 @@ Public Class frmMainPallet
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            If outFile IsNot Nothing Then outFile.Close()
         End Try
     End Sub
 

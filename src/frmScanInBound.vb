@@ -73,7 +73,7 @@ Public Class frmScanInBound
       bcrInBound.ThreadedRead(True)
       cmdBack.Focus()
       txtTotalScans.Text = InboundSummary.TotalScan
-    Else
+    ElseIf bcrInBound IsNot Nothing Then
       bcrInBound.ScannerEnable = False
       bcrInBound.Dispose()
     End If
@@ -300,6 +300,7 @@ Public Class frmScanInBound
       End If
     Catch ex As Exception
       MsgBox(ex.ToString)
+      If Myconnection IsNot Nothing Then Myconnection.Close()
 
       ' The pending scan is cleared so a failed item is not carried into the next scan.
       TempScandata = ""

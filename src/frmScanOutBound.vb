@@ -106,6 +106,7 @@ Public Class frmScanOutBound
     End Function
 
     Private Sub AcceptItem()
+        Dim sqlConnection As SqlCeConnection = Nothing
         Try
             Dim intIndex As Integer
             Dim intUBound As Integer
@@ -141,7 +142,7 @@ Public Class frmScanOutBound
 
                             Dim conString As String = _
                             "Datasource=\Program Files\EPAD_STUDIO\DB_Studio.sdf"
-                            Dim sqlConnection As New SqlCeConnection(conString)
+                            sqlConnection = New SqlCeConnection(conString)
                             Dim strSql As String
                             Dim sqlCmd As SqlCeCommand
                             Dim Dtr As SqlCeDataReader
@@ -222,6 +223,7 @@ Public Class frmScanOutBound
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            If sqlConnection IsNot Nothing Then sqlConnection.Close()
         End Try
 
     End Sub

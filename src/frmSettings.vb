@@ -26,6 +26,7 @@ Public Class frmSettings
 
         Initialize_Settings()
         Me.txtItem.Text = intBarcodeLength.ToString
+        Me.txtGroup.Text = intGroupLength.ToString
         Me.chkEdit.Checked = blnEditEnable
         Me.chkValidate.Checked = blnOBValidate
         Me.chkValidateSD.Checked = blnSDValidate

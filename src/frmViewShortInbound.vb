@@ -63,6 +63,7 @@ Public Class frmViewShortInbound
             End While
 
             dtrInBound.Close()
+            cnnInBound.Close()
 
             Me.Left = (Screen.PrimaryScreen.WorkingArea.Width - Me.Width) / 2
             Me.Top = (Screen.PrimaryScreen.WorkingArea.Height - Me.Height) / 2
@@ -71,6 +72,7 @@ Public Class frmViewShortInbound
             If dtrInBound IsNot Nothing AndAlso Not dtrInBound.IsClosed Then
                 dtrInBound.Close()
             End If
+            If cnnInBound IsNot Nothing Then cnnInBound.Close()
             MessageBox.Show(anError.Message)
         End Try
 
@@ -128,6 +130,7 @@ Public Class frmViewShortInbound
             End While
 
             dtrInBound.Close()
+            cnnInBound.Close()
 
             ' Centers the form in the working area.
             Me.Left = (Screen.PrimaryScreen.WorkingArea.Width - Me.Width) / 2
@@ -136,6 +139,7 @@ Public Class frmViewShortInbound
             If dtrInBound IsNot Nothing AndAlso Not dtrInBound.IsClosed Then
                 dtrInBound.Close()
             End If
+            If cnnInBound IsNot Nothing Then cnnInBound.Close()
             MessageBox.Show(anError.Message)
         End Try
 

@@ -35,6 +35,18 @@ Public Class InBoundTests
     End Sub
 
     <Fact>
+    Public Sub BackWithoutAReaderReturnsToTheMenu()
+        Ui(Sub()
+               Start()
+               EnterInBoundScan()
+               ' As when Load could not make the reader.
+               App.Forms.frmScanInBound.bcrInBound = Nothing
+               Click(App.Forms.frmScanInBound.cmdBack)
+               Assert.True(App.Forms.frmMainInBound.Visible And Not App.Forms.frmScanInBound.Visible)
+           End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ViewOverItemsDeletesEditsAndWarnsOnCancel()
         Ui(Sub()
                Start()

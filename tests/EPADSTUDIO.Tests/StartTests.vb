@@ -23,4 +23,15 @@ Public Class StartTests
            End Sub)
     End Sub
 
+    <Fact>
+    Public Sub StartWithoutTheDatabaseShowsOnlyItsError()
+        Ui(Sub()
+               Start()
+               File.Delete(DeviceFolder & "DB_Studio.sdf")
+               Start(blnRestart:=True)
+               Assert.True(App.Forms.Form1.Visible)
+               Assert.Single(Shown)
+           End Sub)
+    End Sub
+
 End Class
