@@ -41,11 +41,13 @@ Public Class frmFreightStorescan
 
     ' Cleanup resources used by this form.
     Protected Overrides Sub OnClosing(ByVal e As System.ComponentModel.CancelEventArgs)
-        ' Disable the barcode reader.
-        bcrStorescan.ScannerEnable = False
+        ' Disable the barcode reader, unless Load failed to make one.
+        If bcrStorescan IsNot Nothing Then
+            bcrStorescan.ScannerEnable = False
 
-        ' Release the barcode reader resources.
-        bcrStorescan.Dispose()
+            ' Release the barcode reader resources.
+            bcrStorescan.Dispose()
+        End If
 
         ' Continue closing the form.
         MyBase.OnClosing(e)
@@ -95,7 +97,7 @@ Public Class frmFreightStorescan
             ' Set the globals.
             typG.intQtyHelp = CInt(txtHelpers.Text)
             typG.intQtyScan = 0
-            ' CInt throws on blank or non-numeric text, and the catch below reports it.
+            ' CInt throws on blank or non-numeric text, and the first catch below reports it.
             typG.intQtyTotal = CInt(txtTotalItems.Text)
             typG.strFBill = txtFreightBill.Text
             typG.strInitDrv = txtInitials.Text
@@ -112,6 +114,10 @@ Public Class frmFreightStorescan
             Dim x As New frmScanStoreScan
             x.ShowDialog()
             x.Dispose()
+        Catch objEx As InvalidCastException
+            ' A count that is no number is shown, and the entries stay to be corrected.
+            lblWait.Visible = False
+            MsgBox(objEx.Message)
         Catch objEx As Exception
             MsgBox(objEx.Message)
             Call CloseAllStorescanForms()
@@ -141,15 +147,15 @@ Public Class frmFreightStorescan
         Try
             Dim intDash, intPlus As Integer
             ' With a dash, the data is read as bill-total+store, e.g. "12345-40+17" gives bill
-            ' "12345", total "40" and store "17". Without a dash, it is read as initials.
+            ' "12345", total "40" and store "17"; "12345-40" leaves the store blank. Without a
+            ' dash, it is read as initials.
             Dim strData As String = bre.strDataBuffer.ToString.Trim
             intDash = InStr(1, strData, "-")
             intPlus = InStr(1, strData, "+")
+            If intPlus = 0 Then intPlus = strData.Length + 1
             If intDash <> 0 Then
                 txtFreightBill.Text = strData.Substring(0, intDash - 1)
-                ' InStr positions are 1-based. A dash with no plus gives a negative length, which
-                ' Mid rejects, so the message box shows the error after the bill is already filled
-                ' in.
+                ' InStr positions are 1-based.
                 txtTotalItems.Text = Mid(strData, intDash + 1, intPlus - intDash - 1)
                 txtStore.Text = Mid(strData, intPlus + 1)
             Else

@@ -190,7 +190,8 @@ Public Class frmMainStoreScan
         Dim dbCmd As SqlServerCe.SqlCeCommand
 
         'Declaring a SQL Data reader 
-        Dim dbRead As SqlServerCe.SqlCeDataReader
+        Dim dbRead As SqlServerCe.SqlCeDataReader = Nothing
+        Dim file1 As System.IO.TextWriter = Nothing
 
         Dim sqlSelect As String
         Dim Status As String
@@ -215,7 +216,7 @@ Public Class frmMainStoreScan
             dbRead = dbCmd.ExecuteReader()
 
             ' CreateText overwrites the file from any earlier transfer.
-            Dim file1 As System.IO.TextWriter = System.IO.File.CreateText("\My Documents\FBills.txt")
+            file1 = System.IO.File.CreateText("\My Documents\FBills.txt")
 
             While dbRead.Read()
                 ' Columns are taken by position from SELECT *, so this depends on the table's
@@ -306,6 +307,8 @@ Public Class frmMainStoreScan
 
         Catch ex As Exception
 
+            If file1 IsNot Nothing Then file1.Close()
+            If dbRead IsNot Nothing Then dbRead.Close()
             myCon.Close()
             myCon.Dispose()
 

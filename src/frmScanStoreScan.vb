@@ -225,6 +225,7 @@ Public Class frmScanStoreScan
             Do While datareadLocal.Read()
                 cntTempTemp += 1
             Loop
+            datareadLocal.Close()
             If cntTempTemp > 0 Then
                 strSQL = "DELETE FROM TempFB where strFBill <>'A'"
                 curTempTemp = New SqlCeCommand(strSQL, conMain)
@@ -273,10 +274,8 @@ Public Class frmScanStoreScan
             strLocation = "Insert TempIT"
             strSQL = "INSERT INTO TempIT VALUES (@dtmScan, @strScan)"
             curTempTemp = New SqlCeCommand(strSQL, conMain)
-            ' Only the date part of the scan time is written to TempIT, because the long date
-            ' string carries no time of day. The in-memory typScan entry keeps the full Now()
-            ' value, and that full value is what cmdFinish later writes to Items.
-            curTempTemp.Parameters.Add(New SqlCeParameter("@dtmScan", DateTime.Parse(udtTempITTemp.dtmScan.ToLongDateString())))
+            ' The scan's date and time are written to TempIT, as cmdFinish later writes them to Items.
+            curTempTemp.Parameters.Add(New SqlCeParameter("@dtmScan", udtTempITTemp.dtmScan))
             curTempTemp.Parameters.Add(New SqlCeParameter("@strScan", If(udtTempITTemp.strScan, "")))
             curTempTemp.ExecuteNonQuery()
             conMain.Close()
@@ -440,6 +439,7 @@ Public Class frmScanStoreScan
             Do While datareadLocal.Read()
                 RowCountFBills += 1
             Loop
+            datareadLocal.Close()
 
             'If there is a value the freight bill already exists and we 
             'are going to update it in the database

@@ -96,7 +96,7 @@ Public Class frmViewStoreScan
         Dim typLocalTempFBRecord As udtTempFBRecord
         Dim typLocalTempITRecord As udtTempITRecord
         Dim cmdCommand As SqlCeCommand
-        Dim conGlobalDB As SqlCeConnection
+        Dim conGlobalDB As SqlCeConnection = Nothing
 
         'This Code is for updating array  with Listview items
 
@@ -148,7 +148,7 @@ Public Class frmViewStoreScan
                 ' strScan.
                 strQuery = "INSERT INTO TempIT VALUES (@dtmScan, @strScan)"
                 cmdCommand = New SqlCeCommand(strQuery, conGlobalDB)
-                cmdCommand.Parameters.AddWithValue("@dtmScan", Date.Parse(typLocalTempITRecord.dtmScan.ToLongDateString))
+                cmdCommand.Parameters.AddWithValue("@dtmScan", typLocalTempITRecord.dtmScan)
                 ' Nothing becomes an empty string so every parameter carries a value.
                 cmdCommand.Parameters.AddWithValue("@strScan", If(typLocalTempITRecord.strScan, ""))
                 cmdCommand.ExecuteNonQuery()
@@ -198,6 +198,7 @@ Public Class frmViewStoreScan
 
         Catch ex As Exception
             MsgBox(strSQL & "  " & ex.Message)
+            If conGlobalDB IsNot Nothing Then conGlobalDB.Close()
 
         End Try
 
@@ -230,9 +231,9 @@ Public Class frmViewStoreScan
             Beep()
             Exit Sub
         End If
-        ' Clicking a header enables Delete when the list has items, while an empty list only
+        ' Clicking a header enables Delete when a row is selected, while an empty list only
         ' beeps.
-        cmdDelete.Enabled = lstView.Items.Count > 0
+        cmdDelete.Enabled = lstView.SelectedItems.Count > 0
     End Sub
 
     Private Sub lstView_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstView.SelectedIndexChanged

@@ -34,6 +34,22 @@ Public Class StoreScanTests
     End Sub
 
     <Fact>
+    Public Sub FreightBillWithoutAReaderStillCloses()
+        Ui(Sub()
+               Start()
+               Click(App.Forms.Form1.cmdStorescan)
+               OnShown("frmFreightStorescan",
+                       Sub(frm)
+                           ' As when Load could not make the reader.
+                           DirectCast(frm, frmFreightStorescan).bcrStorescan = Nothing
+                           Click(DirectCast(frm, frmFreightStorescan).cmdCancel)
+                       End Sub)
+               Click(App.Forms.frmMainStoreScan.cmdScanFreight)
+               Assert.Empty(Shown)
+           End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ScanItemsChecksEachItemAndKeepsTheProgress()
         Ui(Sub()
                Start()
@@ -58,7 +74,8 @@ Public Class StoreScanTests
                Assert.Equal({"Incorrect Item Length ! ..", "Wrong Store !!", "Item is OVER, continue ?", "Item is OVER, continue ?"}, Shown)
                Assert.Equal({"400001 OK", "999998 OVER"}, typG.typScan.Take(2).Select(Function(typScan) typScan.strScan & " " & typScan.strStatus))
                Assert.Equal({"1|2|3|FB1|AB||999998|0101"}, Rows("SELECT * FROM TempFB"))
-               Assert.Equal({"400001", "999998"}, Rows("SELECT strScan FROM TempIT"))
+               Assert.Equal(typG.typScan.Take(2).Select(Function(typScan) typScan.strScan & " " & typScan.dtmScan.ToString("HH:mm:ss")),
+                            Rows("SELECT strScan || ' ' || strftime('%H:%M:%S', dtmScan) FROM TempIT"))
            End Sub)
     End Sub
 
@@ -78,6 +95,9 @@ Public Class StoreScanTests
                        Sub(frm)
                            With DirectCast(frm, frmViewStoreScan)
                                Assert.Equal("400001 " & CStr(typG.typScan(0).dtmScan), .lstView.Items(0).Text & " " & .lstView.Items(0).SubItems(1).Text)
+                               ' A header click with no row selected leaves Delete off.
+                               GetType(ListView).GetMethod("OnColumnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(.lstView, {New ColumnClickEventArgs(0)})
+                               Assert.False(.cmdDelete.Enabled)
                                .lstView.Items(0).Focused = True
                                .lstView.Items(0).Selected = True
                                Answer(DialogResult.No)
@@ -94,7 +114,7 @@ Public Class StoreScanTests
                            Click(DirectCast(frm, frmScanStoreScan).cmdCancel)
                        End Sub)
                Click(App.Forms.frmMainStoreScan.cmdScanFreight)
-               Assert.Equal({"400002"}, Rows("SELECT strScan FROM TempIT"))
+               Assert.Equal({"400002 " & typG.typScan(0).dtmScan.ToString("HH:mm:ss")}, Rows("SELECT strScan || ' ' || strftime('%H:%M:%S', dtmScan) FROM TempIT"))
                Assert.Equal({"1|400002"}, Rows("SELECT intQtyScan, strScanLast FROM TempFB"))
            End Sub)
     End Sub
