@@ -1,4 +1,4 @@
-''' <summary>Faults seen in the jobs: over-item O.K., scan status, Settings boxes, helpers count.</summary>
+''' <summary>Over-item O.K., the status kept by StoreScan View, the Settings check boxes and the helpers count.</summary>
 Public Class FaultTests
 
     <Fact>

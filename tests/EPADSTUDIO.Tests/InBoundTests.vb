@@ -1,4 +1,4 @@
-''' <summary>InBound: scan, View Over Items, Transfer, Delete All and Back (jobs 5, 6, 8 and 9).</summary>
+''' <summary>InBound: scan, View Over Items, Transfer, Delete All and Back.</summary>
 Public Class InBoundTests
 
     <Fact>

@@ -1,5 +1,5 @@
-''' <summary>Entering each module reloads its table from the host's list (jobs 4, 10, 14 and 18),
-''' and a listed item then takes the listed branch.</summary>
+''' <summary>Entering each module reloads its table from the host's list, and a
+''' listed item then takes the listed branch.</summary>
 Public Class MasterListTests
 
     <Fact>

@@ -1,4 +1,4 @@
-''' <summary>The menu's Settings and Exit (jobs 2 and 3).</summary>
+''' <summary>The menu's Settings and Exit.</summary>
 Public Class MenuTests
 
     <Fact>

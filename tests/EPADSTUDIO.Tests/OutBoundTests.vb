@@ -1,4 +1,4 @@
-''' <summary>OutBound: scan, View/Edit, Transfer, Delete All and Back (jobs 11 to 13).</summary>
+''' <summary>OutBound: scan, View/Edit, Transfer, Delete All and Back.</summary>
 Public Class OutBoundTests
 
     <Fact>

@@ -1,4 +1,4 @@
-''' <summary>Pallet: scan, View Items, Transfer, Delete All and Back (jobs 15 to 17).</summary>
+''' <summary>Pallet: scan, View Items, Transfer, Delete All and Back.</summary>
 Public Class PalletTests
 
     <Fact>

@@ -1,4 +1,4 @@
-''' <summary>StoreScan: freight bill, Scan Items, View, Finish, Transfer and Delete Items (jobs 19 to 24).</summary>
+''' <summary>StoreScan: freight bill, Scan Items, View, Finish, Transfer and Delete Items.</summary>
 Public Class StoreScanTests
 
     Private Const FilledTables As String =
