@@ -348,8 +348,8 @@ Module ModInitializeForms
 		Dim drTypeData As SqlServerCe.SqlCeDataReader
 
 		Try
-			Dim strMasterForBillno As String
-			Dim strMaterfBillDesc As String
+			Dim strStore As String
+			Dim strItem As String
 			cnDBase.Open()
 			cmdObj.CommandType = CommandType.Text
 			drTypeData = cmdObj.ExecuteReader
@@ -369,9 +369,9 @@ Module ModInitializeForms
 			drTypeData.Close()
 			cnDBase.Close()
 
-			' Each line must be "FBill|Description", e.g. "1234|North Store" gives ("1234", "North
-			' Store"). Fields after the second are ignored. A line with no '|', including a blank
-			' line, throws, and rows inserted before it stay because there is no transaction.
+			' Each line must be "Store|Item", e.g. "0101|400001" gives ("0101", "400001"). Fields
+			' after the second are ignored. A line with no '|', including a blank line, throws, and
+			' rows inserted before it stay because there is no transaction.
 			sr = New System.IO.StreamReader("\Program Files\EPAD_STUDIO\Storescan.txt")
 			strLine = sr.ReadLine()
 			While Not strLine Is Nothing
@@ -379,17 +379,17 @@ Module ModInitializeForms
 				cnDBase.Open()
 				cmdObj.CommandType = CommandType.Text
 				getData = strLine.Split(New Char() {"|"c})
-				strMasterForBillno = getData(0)
-				strMaterfBillDesc = getData(1)
+				strStore = getData(0)
+				strItem = getData(1)
 				strTitle = "Write Master Data into the Database"
 
 				' This has no column list, so MasterFBill must have exactly two columns, in the
-				' order FBill then description.
+				' order FBill (the store) then Item.
 				sql = "INSERT INTO MasterFBill Values (@Value1, @Value2)"
 
 				cmdObj = New SqlServerCe.SqlCeCommand(sql, cnDBase)
-				cmdObj.Parameters.AddWithValue("@Value1", strMasterForBillno)
-				cmdObj.Parameters.AddWithValue("@Value2", strMaterfBillDesc)
+				cmdObj.Parameters.AddWithValue("@Value1", strStore)
+				cmdObj.Parameters.AddWithValue("@Value2", strItem)
 				cmdObj.ExecuteNonQuery()
 
 				cnDBase.Close()
@@ -424,8 +424,8 @@ Module ModInitializeForms
         Dim drTypeData As SqlServerCe.SqlCeDataReader
 
         Try
-            Dim strMasterForBillno As String
-            Dim strMaterfBillDesc As String
+            Dim strItem As String
+            Dim strStore As String
             cnDBase.Open()
             cmdObj.CommandType = CommandType.Text
             drTypeData = cmdObj.ExecuteReader
@@ -451,15 +451,15 @@ Module ModInitializeForms
                 cnDBase.Open()
                 cmdObj.CommandType = CommandType.Text
                 getData = strLine.Split(New Char() {"|"c})
-                strMasterForBillno = getData(0)
-                strMaterfBillDesc = getData(1)
+                strItem = getData(0)
+                strStore = getData(1)
                 strTitle = "Write Master Data into the Database"
 
                 sql = "INSERT INTO InBound Values (@Value1, @Value2)"
 
                 cmdObj = New SqlServerCe.SqlCeCommand(sql, cnDBase)
-                cmdObj.Parameters.AddWithValue("@Value1", strMasterForBillno)
-                cmdObj.Parameters.AddWithValue("@Value2", strMaterfBillDesc)
+                cmdObj.Parameters.AddWithValue("@Value1", strItem)
+                cmdObj.Parameters.AddWithValue("@Value2", strStore)
                 cmdObj.ExecuteNonQuery()
 
                 cnDBase.Close()
@@ -493,8 +493,8 @@ Module ModInitializeForms
         Dim drTypeData As SqlServerCe.SqlCeDataReader
 
         Try
-            Dim strMasterForBillno As String
-            Dim strMaterfBillDesc As String
+            Dim strItem As String
+            Dim strStore As String
             cnDBase.Open()
             cmdObj.CommandType = CommandType.Text
             drTypeData = cmdObj.ExecuteReader
@@ -520,15 +520,15 @@ Module ModInitializeForms
                 cnDBase.Open()
                 cmdObj.CommandType = CommandType.Text
                 getData = strLine.Split(New Char() {"|"c})
-                strMasterForBillno = getData(0)
-                strMaterfBillDesc = getData(1)
+                strItem = getData(0)
+                strStore = getData(1)
                 strTitle = "Write Master Data into the Database"
 
                 sql = "INSERT INTO OutBound Values (@Value1, @Value2)"
 
                 cmdObj = New SqlServerCe.SqlCeCommand(sql, cnDBase)
-                cmdObj.Parameters.AddWithValue("@Value1", strMasterForBillno)
-                cmdObj.Parameters.AddWithValue("@Value2", strMaterfBillDesc)
+                cmdObj.Parameters.AddWithValue("@Value1", strItem)
+                cmdObj.Parameters.AddWithValue("@Value2", strStore)
                 cmdObj.ExecuteNonQuery()
 
                 cnDBase.Close()
@@ -562,8 +562,8 @@ Module ModInitializeForms
         Dim drTypeData As SqlServerCe.SqlCeDataReader
 
         Try
-            Dim strMasterForBillno As String
-            Dim strMaterfBillDesc As String
+            Dim strItem As String
+            Dim strStore As String
             cnDBase.Open()
             cmdObj.CommandType = CommandType.Text
             drTypeData = cmdObj.ExecuteReader
@@ -589,15 +589,15 @@ Module ModInitializeForms
                 cnDBase.Open()
                 cmdObj.CommandType = CommandType.Text
                 getData = strLine.Split(New Char() {"|"c})
-                strMasterForBillno = getData(0)
-                strMaterfBillDesc = getData(1)
+                strItem = getData(0)
+                strStore = getData(1)
                 strTitle = "Write Master Data into the Database"
 
                 sql = "INSERT INTO Pallet Values (@Value1, @Value2)"
 
                 cmdObj = New SqlServerCe.SqlCeCommand(sql, cnDBase)
-                cmdObj.Parameters.AddWithValue("@Value1", strMasterForBillno)
-                cmdObj.Parameters.AddWithValue("@Value2", strMaterfBillDesc)
+                cmdObj.Parameters.AddWithValue("@Value1", strItem)
+                cmdObj.Parameters.AddWithValue("@Value2", strStore)
                 cmdObj.ExecuteNonQuery()
 
                 cnDBase.Close()

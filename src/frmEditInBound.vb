@@ -5,10 +5,10 @@ Public Class frmEditInBound
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
 
-        Dim udcMsgBox As Integer
+        Dim intAnswer As Integer
 
-        udcMsgBox = MsgBox("If you cancel, you will lose your changes.  Do you still wish to cancel?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
-        If udcMsgBox = MsgBoxResult.No Then
+        intAnswer = MsgBox("If you cancel, you will lose your changes.  Do you still wish to cancel?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
+        If intAnswer = MsgBoxResult.No Then
             Exit Sub
         Else
             frmViewInBound.Enabled = True
@@ -21,12 +21,12 @@ Public Class frmEditInBound
 
 
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
-        Dim udcMsgBox As Integer
+        Dim intAnswer As Integer
         Dim strItemBarcode As String
         Dim intCnt As Integer
 
-        udcMsgBox = MsgBox("Are You Sure, you want to save your changes?  ", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
-        If udcMsgBox = MsgBoxResult.No Then
+        intAnswer = MsgBox("Are You Sure, you want to save your changes?  ", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
+        If intAnswer = MsgBoxResult.No Then
             Exit Sub
         Else
 

@@ -4,7 +4,7 @@ Public Class frmEditOutBound
     ''' Cancel discards the typed store, and the view form is re-enabled before this form hides so
     ''' the user can go back to it.
     ''' </summary>
-    Private Sub cmdCancel_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
+    Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
 
         If MsgBox("If you cancel, you will lose your changes.  Do you still wish to cancel?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then
             Exit Sub

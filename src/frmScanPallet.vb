@@ -226,7 +226,7 @@ Public Class frmScanPallet
 
   End Sub
 
-  Private Sub cmdBack_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBack.Click
+  Private Sub cmdBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBack.Click
 
     frmMainPallet.Show()
     Me.Enabled = False

@@ -118,7 +118,7 @@ Public Class frmViewOutBound
             Dim i As Integer
             Dim j As Integer
             Dim strScan As String
-            Dim TempInt As Integer = 1
+            Dim intTempIndex As Integer = 1
             For i = 1 To lstView.Items.Count
                 strLocation = "Start i Array Manipulation -- " & CStr(i)
                 strScan = CStr(lstView.Items(i - 1))
@@ -127,13 +127,13 @@ Public Class frmViewOutBound
                     ' Matching is by scan text and stops at the first hit. If two scans share the
                     ' same text, both list entries copy the first matching record.
                     If ItemData(j).strScanData = strScan Then
-                        TempOutBoundData(TempInt).strScanData = ItemData(j).strScanData
-                        TempOutBoundData(TempInt).strUser = ItemData(j).strUser
-                        TempOutBoundData(TempInt).strStore = ItemData(j).strStore
-                        TempOutBoundData(TempInt).DatetimeScan = ItemData(j).DatetimeScan
-                        TempOutBoundData(TempInt).IntSrItemNum = ItemData(j).IntSrItemNum
+                        TempOutBoundData(intTempIndex).strScanData = ItemData(j).strScanData
+                        TempOutBoundData(intTempIndex).strUser = ItemData(j).strUser
+                        TempOutBoundData(intTempIndex).strStore = ItemData(j).strStore
+                        TempOutBoundData(intTempIndex).DatetimeScan = ItemData(j).DatetimeScan
+                        TempOutBoundData(intTempIndex).IntSrItemNum = ItemData(j).IntSrItemNum
 
-                        TempInt = TempInt + 1
+                        intTempIndex = intTempIndex + 1
 
                         Exit For
                     End If

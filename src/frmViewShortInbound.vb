@@ -8,7 +8,7 @@ Public Class frmViewShortInbound
     ''' <summary>
     ''' Runs each time the form is shown or hidden; the body is the same as the Load handler.
     ''' </summary>
-    Private Sub lstView_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+    Private Sub frmViewShortInbound_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         'PURPOSE:       Allows the user to view the shorts on inbound
         Dim intList As Integer
         Dim cmdInBound As SqlCeCommand

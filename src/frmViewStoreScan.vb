@@ -17,7 +17,7 @@ Public Class frmViewStoreScan
     Public Sub Setup_frmView()
 
         Dim intLocalCounter As Integer
-        Dim typLocalScan As ListViewItem
+        Dim lviLocalScan As ListViewItem
         Dim dtmLocalStamp As Date
         Dim strLocalScan As String
 
@@ -46,13 +46,13 @@ Public Class frmViewStoreScan
             dtmLocalStamp = typG.typScan(intLocalCounter - 1).dtmScan
 
             'Create a new listview item with the strLocalScan text.
-            typLocalScan = New ListViewItem(strLocalScan)
+            lviLocalScan = New ListViewItem(strLocalScan)
 
             'Add a subitem containing scan time of item.
-            typLocalScan.SubItems.Add(dtmLocalStamp)
+            lviLocalScan.SubItems.Add(dtmLocalStamp)
 
             'Add the list view item with data to the listiview.
-            lstView.Items.Add(typLocalScan)
+            lstView.Items.Add(lviLocalScan)
         Next
 
     End Sub
@@ -90,7 +90,7 @@ Public Class frmViewStoreScan
     ' Code  for  OK  button
     Private Sub cmdOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdOK.Click
 
-        Dim strSQL As String = ""
+        Dim strLocation As String = ""
         Dim strQuery As String
         Dim intLocalScanCounter As Integer
         Dim typLocalTempFBRecord As udtTempFBRecord
@@ -102,9 +102,9 @@ Public Class frmViewStoreScan
 
         Try
 
-            ' strSQL names the current step so the error box shows where the save stopped, for
+            ' strLocation names the current step so the error box shows where the save stopped, for
             ' example "Dump  " followed by the exception message.
-            strSQL = "Array"
+            strLocation = "Array"
 
             ' The scans as they stood, so that each kept scan keeps its status.
             Dim typOldScan() As udtScan = typG.typScan
@@ -123,7 +123,7 @@ Public Class frmViewStoreScan
             Next
 
             'This code changes the data in the database
-            strSQL = "Table"
+            strLocation = "Table"
 
             Dim ConnectionString As String = "Datasource=\Program Files\EPAD_STUDIO\DB_Studio.sdf"
 
@@ -139,7 +139,7 @@ Public Class frmViewStoreScan
             cmdCommand = New SqlCeCommand(strQuery, conGlobalDB)
             cmdCommand.ExecuteNonQuery()
 
-            strSQL = "Dump"
+            strLocation = "Dump"
             For intLocalScanCounter = 1 To typG.intQtyScan
 
                 typLocalTempITRecord.dtmScan = typG.typScan(intLocalScanCounter - 1).dtmScan
@@ -156,7 +156,7 @@ Public Class frmViewStoreScan
 
             'Must also remove any data from TempFB since items are deleted...
 
-            strSQL = "Delete TempFB"
+            strLocation = "Delete TempFB"
             ' Rows with a strFBill of 'A' are kept, and every other row is replaced by one row
             ' built from typG.
             strQuery = "DELETE FROM TempFB where strFBill <>'A'"
@@ -173,7 +173,7 @@ Public Class frmViewStoreScan
             typLocalTempFBRecord.strStoreNum = typG.strStoreNum
 
 
-            strSQL = "Insert TempFB"
+            strLocation = "Insert TempFB"
             ' Values bind by position, so TempFB's column order must match these eight parameters.
             strQuery = "INSERT INTO TempFB VALUES (@intQtyHelp, @intQtyScan, @intQtyTotal, " & _
                 "@strFBill, @strInitDrv, @strInitMgr, @strScanLast, @strStoreNum)"
@@ -188,7 +188,7 @@ Public Class frmViewStoreScan
             cmdCommand.Parameters.AddWithValue("@strStoreNum", If(typLocalTempFBRecord.strStoreNum, ""))
             cmdCommand.ExecuteNonQuery()
 
-            strSQL = "Clean"
+            strLocation = "Clean"
             conGlobalDB.Close()
             conGlobalDB.Dispose()
 
@@ -197,7 +197,7 @@ Public Class frmViewStoreScan
             cmdCancel.Text = "Done"
 
         Catch ex As Exception
-            MsgBox(strSQL & "  " & ex.Message)
+            MsgBox(strLocation & "  " & ex.Message)
             If conGlobalDB IsNot Nothing Then conGlobalDB.Close()
 
         End Try
