@@ -1,7 +1,6 @@
 Option Explicit On
 
 Module ModInitializeForms
-    Dim strErrLoc As String
 
     Public Sub Initialize_frmEditInBound()
         Dim intOrderCount As Integer
@@ -108,7 +107,6 @@ Module ModInitializeForms
             frmMainOutBound.cmdTransfer.Enabled = False
         End If
         ExitDecision = False
-        strErrLoc = "database connection"
 
     End Sub
 
@@ -192,7 +190,6 @@ Module ModInitializeForms
 
         End If
         ExitDecision = False
-        strErrLoc = "database connection"
     End Sub
 
     Public Sub Initialize_frmScanInBound()
@@ -255,10 +252,8 @@ Module ModInitializeForms
     '*   Initialize_frmMainStoreScan                                                                     *
     '****************************************************************************************************
     Public Sub Initialize_frmMainStoreScan()
-        strErrLoc = "database connection"
         ' This must run before the Transfer button is set below, because it sets ReadyForTransfer.
         CheckStoreScanDatabase()
-        strErrLoc = "Show Main"
         frmMainStoreScan.cmdBack.Focus()
         ' Evaluated as (typG.strFBill = "") = False, so Scan Items is enabled only when an FBill
         ' is set.
@@ -297,7 +292,6 @@ Module ModInitializeForms
     '****************************************************************************************************
     Private Sub CheckStoreScanDatabase()
 
-		Dim strTitle As String = "Database Connection Check"
 		Dim mstrConnection As String = "Datasource=\Program Files\EPAD_STUDIO\DB_Studio.sdf"
 		Dim cnDBase As New SqlServerCe.SqlCeConnection(mstrConnection)
 		Dim sql As String = "SELECT * from FBills"
@@ -336,9 +330,8 @@ Module ModInitializeForms
     '****************************************************************************************************
     Public Sub GetMasterFBill()
 
-		Dim strTitle As String = "Check Master Data"
 		Dim mstrConnection As String = "Datasource=\Program Files\EPAD_STUDIO\DB_Studio.sdf"
-		Dim getData As String() = New String(2) {}
+		Dim getData As String()
 		Dim strLine As String
 		Dim cnDBase As New SqlServerCe.SqlCeConnection(mstrConnection)
 		Dim sql As String = "SELECT * from MasterFBill"
@@ -381,7 +374,6 @@ Module ModInitializeForms
 				getData = strLine.Split(New Char() {"|"c})
 				strStore = getData(0)
 				strItem = getData(1)
-				strTitle = "Write Master Data into the Database"
 
 				' This has no column list, so MasterFBill must have exactly two columns, in the
 				' order FBill (the store) then Item.
@@ -412,9 +404,8 @@ Module ModInitializeForms
     '****************************************************************************************************
     Public Sub UpdateInboundDatabase()
 
-        Dim strTitle As String = "Check Master Data"
         Dim mstrConnection As String = "Datasource=\Program Files\EPAD_STUDIO\DB_Studio.sdf"
-        Dim getData As String() = New String(2) {}
+        Dim getData As String()
         Dim strLine As String
         Dim cnDBase As New SqlServerCe.SqlCeConnection(mstrConnection)
         Dim sql As String = "SELECT * from InBound"
@@ -453,7 +444,6 @@ Module ModInitializeForms
                 getData = strLine.Split(New Char() {"|"c})
                 strItem = getData(0)
                 strStore = getData(1)
-                strTitle = "Write Master Data into the Database"
 
                 sql = "INSERT INTO InBound Values (@Value1, @Value2)"
 
@@ -481,9 +471,8 @@ Module ModInitializeForms
     '****************************************************************************************************
     Public Sub UpdateOutBoundDatabase()
 
-        Dim strTitle As String = "Check Master Data"
         Dim mstrConnection As String = "Datasource=\Program Files\EPAD_STUDIO\DB_Studio.sdf"
-        Dim getData As String() = New String(2) {}
+        Dim getData As String()
         Dim strLine As String
         Dim cnDBase As New SqlServerCe.SqlCeConnection(mstrConnection)
         Dim sql As String = "SELECT * from OutBound"
@@ -522,7 +511,6 @@ Module ModInitializeForms
                 getData = strLine.Split(New Char() {"|"c})
                 strItem = getData(0)
                 strStore = getData(1)
-                strTitle = "Write Master Data into the Database"
 
                 sql = "INSERT INTO OutBound Values (@Value1, @Value2)"
 
@@ -550,9 +538,8 @@ Module ModInitializeForms
     '****************************************************************************************************
     Public Sub UpdatePalletDatabase()
 
-        Dim strTitle As String = "Check Master Data"
         Dim mstrConnection As String = "Datasource=\Program Files\EPAD_STUDIO\DB_Studio.sdf"
-        Dim getData As String() = New String(2) {}
+        Dim getData As String()
         Dim strLine As String
         Dim cnDBase As New SqlServerCe.SqlCeConnection(mstrConnection)
         Dim sql As String = "SELECT * from Pallet"
@@ -591,7 +578,6 @@ Module ModInitializeForms
                 getData = strLine.Split(New Char() {"|"c})
                 strItem = getData(0)
                 strStore = getData(1)
-                strTitle = "Write Master Data into the Database"
 
                 sql = "INSERT INTO Pallet Values (@Value1, @Value2)"
 

@@ -212,7 +212,6 @@ Public Class frmMainStoreScan
             myCon.Open()
 
             'Execute the sql query 
-            dbCmd = New SqlServerCe.SqlCeCommand(sqlSelect, myCon)
             dbRead = dbCmd.ExecuteReader()
 
             ' CreateText overwrites the file from any earlier transfer.

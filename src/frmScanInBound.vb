@@ -178,15 +178,8 @@ Public Class frmScanInBound
     Dim i As Integer
     Dim incount As Integer
     Dim upperbound As Integer
-    Dim targettype As Short = Me.cmbType.SelectedIndex ' Default will be last value selected
-    Dim targetstatus As Short = Me.cmbStatus.SelectedIndex
 
     Try
-
-      targettype = cmbType.SelectedIndex ' Default will be last value selected
-
-      targetstatus = cmbStatus.SelectedIndex
-
 
       ' User, trailer and seal are required. The group may be empty.
       If txtUser.Text.ToString <> "" And txtTrailer.Text.ToString <> "" And txtSeal.Text.ToString <> "" Then

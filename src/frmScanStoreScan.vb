@@ -432,7 +432,6 @@ Public Class frmScanStoreScan
         Try
             conMain.Open()
             'First: write the Freight Bill to the datatable..
-            curMain = New SqlCeCommand(strSQL, conMain)
             curMain.Parameters.Add(New SqlCeParameter("@strID", If(typG.strFBill, "")))
             Dim datareadLocal As SqlCeDataReader = curMain.ExecuteReader()
             Dim RowCountFBills As Integer = 0

@@ -6,8 +6,6 @@ Public Class frmSettings
     Dim conSQL As SqlCeConnection
     Dim strSQL As String
     Dim cmdUpdate As SqlCeCommand
-    Dim sqlData As SqlCeDataReader
-    Dim RowCount As Integer = 0
 
     ''' <summary>
     ''' Runs each time the form is shown or regains focus, so any unsaved text in txtItem and txtGroup and the
@@ -88,7 +86,6 @@ Public Class frmSettings
         Catch ex As Exception
 
             MessageBox.Show(ex.Message)
-            If sqlData IsNot Nothing Then sqlData.Close()
             conSQL.Close()
 
         End Try

@@ -135,8 +135,6 @@ Public Class frmViewStoreScan
             strQuery = "DELETE FROM TempIT where strScan <> 'A'"
             cmdCommand = New SqlCeCommand(strQuery, conGlobalDB)
             conGlobalDB.Open()
-
-            cmdCommand = New SqlCeCommand(strQuery, conGlobalDB)
             cmdCommand.ExecuteNonQuery()
 
             strLocation = "Dump"
