@@ -26,8 +26,8 @@ Module ModInitializeForms
                     frmEditInBound.txtGroup.Text = ItemData(intOrderCount).strGroup
                     ' The stored type and status are used directly as list positions, so a value
                     ' outside the combo's item range throws and is reported by the Catch.
-                    frmEditInBound.cmbType.SelectedIndex = CInt(ItemData(intOrderCount).intType)
-                    frmEditInBound.cmbStatus.SelectedIndex = CInt(ItemData(intOrderCount).intStatus)
+                    frmEditInBound.cmbType.SelectedIndex = ItemData(intOrderCount).intType
+                    frmEditInBound.cmbStatus.SelectedIndex = ItemData(intOrderCount).intStatus
                     Exit For
                 End If
             Next

@@ -149,7 +149,7 @@ Public Class frmFreightStorescan
             ' With a dash, the data is read as bill-total+store, e.g. "12345-40+17" gives bill
             ' "12345", total "40" and store "17"; "12345-40" leaves the store blank. Without a
             ' dash, it is read as initials.
-            Dim strData As String = bre.strDataBuffer.ToString.Trim
+            Dim strData As String = bre.strDataBuffer.Trim
             intDash = InStr(1, strData, "-")
             intPlus = InStr(1, strData, "+")
             If intPlus = 0 Then intPlus = strData.Length + 1

@@ -79,8 +79,8 @@ Public Class frmMainInBound
                 For X = 1 To InboundSummary.TotalScan
                     filExport.WriteLine(ItemData(X).strUser & _
                         "|" & ItemData(X).strTrailer & "|" & ItemData(X).strSeal & "|" & _
-                        CInt(ItemData(X).intType) & "|" & ItemData(X).strScanData & "|" & _
-                        CInt(ItemData(X).intStatus) & "|" & ItemData(X).DatetimeScan.ToShortDateString & "|" & _
+                        ItemData(X).intType & "|" & ItemData(X).strScanData & "|" & _
+                        ItemData(X).intStatus & "|" & ItemData(X).DatetimeScan.ToShortDateString & "|" & _
                         ItemData(X).DatetimeScan.ToLongTimeString & "|" & ItemData(X).strGroup & "|" & ItemData(X).IntSrItemNum)
                 Next X
 

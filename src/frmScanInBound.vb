@@ -15,10 +15,10 @@ Public Class frmScanInBound
   Private Sub txtTrailer_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTrailer.TextChanged
     ' Get Trailer Value
 
-    If txtTrailer.Text.ToString <> "" Then
+    If txtTrailer.Text <> "" Then
       ' Clearing the box leaves InBoundTrailer at its last value. AcceptItem checks the text boxes
       ' themselves.
-      InBoundTrailer = txtTrailer.Text.ToString.Trim
+      InBoundTrailer = txtTrailer.Text.Trim
     End If
 
   End Sub
@@ -26,8 +26,8 @@ Public Class frmScanInBound
   Private Sub txtSeal_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSeal.TextChanged
     ' Get Seal Value
 
-    If txtSeal.Text.ToString <> "" Then
-      InBoundSeal = txtSeal.Text.ToString.Trim
+    If txtSeal.Text <> "" Then
+      InBoundSeal = txtSeal.Text.Trim
     End If
 
   End Sub
@@ -90,7 +90,7 @@ Public Class frmScanInBound
     txtGroup.Text = ""
     Me.cmbStatus.SelectedIndex = 0
     txtLastScan.Text = ""
-    txtTotalScans.Text = CInt(0)
+    txtTotalScans.Text = 0
     ' Element 0 is kept as the header entry, so scanned items always start at index 1 and the
     ' upper bound equals the number of items scanned.
     ReDim ItemData(0) ' Resize itemdata so only the header array is left
@@ -115,8 +115,8 @@ Public Class frmScanInBound
   Private Sub txtGroup_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGroup.TextChanged
     ' Get Group Value
 
-    If txtGroup.Text.ToString <> "" Then
-      InBoundGroup = txtGroup.Text.ToString.Trim
+    If txtGroup.Text <> "" Then
+      InBoundGroup = txtGroup.Text.Trim
     Else
       InBoundGroup = ""
     End If
@@ -152,8 +152,8 @@ Public Class frmScanInBound
   Private Sub txtUser_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtUser.TextChanged
     ' Get User Id 
 
-    If txtUser.Text.ToString <> "" Then
-      InBoundUser = txtUser.Text.ToString.Trim
+    If txtUser.Text <> "" Then
+      InBoundUser = txtUser.Text.Trim
     Else
       InBoundUser = ""
     End If
@@ -182,7 +182,7 @@ Public Class frmScanInBound
     Try
 
       ' User, trailer and seal are required. The group may be empty.
-      If txtUser.Text.ToString <> "" And txtTrailer.Text.ToString <> "" And txtSeal.Text.ToString <> "" Then
+      If txtUser.Text <> "" And txtTrailer.Text <> "" And txtSeal.Text <> "" Then
         If TempScandata.Trim <> "" Then
 
 
@@ -328,14 +328,14 @@ Public Class frmScanInBound
       ' be exactly intGroupLength characters and begin with "G". Focus then moves on, so the next
       ' scan counts as an item.
       If txtGroup.Focused Then
-        If bre.strDataBuffer.ToString.Trim.Length <> intGroupLength Then
+        If bre.strDataBuffer.Trim.Length <> intGroupLength Then
           Beep()
           MsgBox("Group must be " & intGroupLength & " characters Long! ..")
           Exit Sub
         End If
 
-        If bre.strDataBuffer.ToString.Trim.Substring(0, 1) = "G" Then
-          txtGroup.Text = bre.strDataBuffer.ToString.Trim
+        If bre.strDataBuffer.Trim.Substring(0, 1) = "G" Then
+          txtGroup.Text = bre.strDataBuffer.Trim
           txtLastScan.Focus()
         Else
           Beep()
@@ -345,7 +345,7 @@ Public Class frmScanInBound
       End If
 
 
-      TempScandata = bre.strDataBuffer.ToString.Trim
+      TempScandata = bre.strDataBuffer.Trim
       AcceptItem()
 
     Catch ex As Exception

@@ -6,15 +6,15 @@ Public Class frmScanOutBound
 
     Private Sub txtUser_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtUser.TextChanged
         ' An emptied box does not clear OutBoundUser, so the previous value stays in effect.
-        If Me.txtUser.Text.ToString <> "" Then
-            OutBoundUser = txtUser.Text.ToString.Trim
+        If Me.txtUser.Text <> "" Then
+            OutBoundUser = txtUser.Text.Trim
         End If
     End Sub
 
     Private Sub txtStore_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtStore.TextChanged
         ' As with the user ID, clearing the box keeps the previous OutBoundStore.
-        If Me.txtStore.Text.ToString <> "" Then
-            OutBoundStore = txtStore.Text.ToString.Trim
+        If Me.txtStore.Text <> "" Then
+            OutBoundStore = txtStore.Text.Trim
         End If
     End Sub
 
@@ -117,7 +117,7 @@ Public Class frmScanOutBound
             End If
 
             ' Both the user ID and the store must be filled before any scan is accepted.
-            If Me.txtUser.Text.ToString <> "" And Me.txtStore.Text.ToString <> "" Then
+            If Me.txtUser.Text <> "" And Me.txtStore.Text <> "" Then
                 If txtLastScan.Text.Trim = "" Then
                     Exit Sub
                 Else
@@ -248,7 +248,7 @@ Public Class frmScanOutBound
                 Exit Sub
             End If
 
-            txtLastScan.Text = bre.strDataBuffer.ToString.Trim
+            txtLastScan.Text = bre.strDataBuffer.Trim
             AcceptItem()
 
         Catch ex As Exception

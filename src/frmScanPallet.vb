@@ -53,8 +53,8 @@ Public Class frmScanPallet
   End Sub
 
   Private Sub txtGroup_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtGroup.TextChanged
-    If txtGroup.Text.ToString() <> "" Then
-      PalletGroup = (txtGroup.Text.ToString()).Trim
+    If txtGroup.Text <> "" Then
+      PalletGroup = txtGroup.Text.Trim
     Else
       PalletGroup = ""
     End If
@@ -209,7 +209,7 @@ Public Class frmScanPallet
 
   Private Sub cmdEnter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEnter.Click
 
-    If txtUser.Text.ToString() <> "" And txtStore.Text.ToString() <> "" Then
+    If txtUser.Text <> "" And txtStore.Text <> "" Then
       PalletSummary.strLastStore = PalletStore
     Else
       Beep()
@@ -254,8 +254,8 @@ Public Class frmScanPallet
 
 
   Private Sub txtStore_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtStore.TextChanged
-    If txtStore.Text.ToString() <> "" Then
-      PalletStore = (txtStore.Text.ToString()).Trim
+    If txtStore.Text <> "" Then
+      PalletStore = txtStore.Text.Trim
       ' A different store from the last scanned one restarts the per-store count.
       If PalletStore.ToUpper = PalletSummary.strLastStore.ToUpper Then
       Else
@@ -267,8 +267,8 @@ Public Class frmScanPallet
   End Sub
 
   Private Sub txtUser_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtUser.TextChanged
-    If txtUser.Text.ToString() <> "" Then
-      PalletUser = (txtUser.Text.ToString()).Trim
+    If txtUser.Text <> "" Then
+      PalletUser = txtUser.Text.Trim
 
     Else
       PalletUser = ""
@@ -280,7 +280,7 @@ Public Class frmScanPallet
     Try
       ' Threaded reads can still arrive after the form is disabled; those are dropped.
       If Me.Enabled = False Then Exit Sub
-      If txtUser.Text.ToString() <> "" And txtStore.Text.ToString() <> "" Then
+      If txtUser.Text <> "" And txtStore.Text <> "" Then
         PalletSummary.strLastStore = PalletStore
       Else
         Beep()
@@ -291,17 +291,17 @@ Public Class frmScanPallet
 
       ' A scan while Group has focus sets the group and is never recorded as an item.
       If txtGroup.Focused = True Then
-        If bre.strDataBuffer.ToString.Trim.Length <> intGroupLength Then
+        If bre.strDataBuffer.Trim.Length <> intGroupLength Then
           Beep()
           MsgBox("Group length must be " & intGroupLength & " ! ..")
         Else
           ' The length check runs first, so Substring only sees a buffer of intGroupLength
           ' characters.
-          If bre.strDataBuffer.ToString.Trim.Substring(0, 1).ToUpper = "G" Then txtGroup.Text = bre.strDataBuffer.ToString.Trim : txtLastScan.Focus() Else Beep() : MsgBox("Group Must start with G ..")
+          If bre.strDataBuffer.Trim.Substring(0, 1).ToUpper = "G" Then txtGroup.Text = bre.strDataBuffer.Trim : txtLastScan.Focus() Else Beep() : MsgBox("Group Must start with G ..")
         End If
         Exit Sub
       End If
-      TempScandata = bre.strDataBuffer.ToString.Trim
+      TempScandata = bre.strDataBuffer.Trim
       AcceptItem()
     Catch ex As Exception
       MsgBox(ex.Message)

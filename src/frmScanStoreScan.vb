@@ -730,7 +730,7 @@ Public Class frmScanStoreScan
         '
         ' Transfer memory variable: Save from scanner to memory
         '
-        typG.strScanLast = bre.strDataBuffer.ToString().Trim()
+        typG.strScanLast = bre.strDataBuffer.Trim()
         ' Scanned and typed items go through the same checks and saving in ItemScan.
         Call ItemScan()
     End Sub
