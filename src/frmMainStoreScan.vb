@@ -220,7 +220,11 @@ Public Class frmMainStoreScan
             While dbRead.Read()
                 ' Columns are taken by position from SELECT *, so this depends on the table's
                 ' column order. The kept 'A' row is exported too.
-                file1.WriteLine(dbRead.GetValue(0) & "|" & dbRead.GetValue(1) & "|" & dbRead.GetValue(2) & "|" & dbRead.GetValue(3) & "|" & dbRead.GetValue(4))
+                file1.WriteLine(dbRead.GetValue(tFBillsDatabaseFields.strID_Field) & "|" & _
+                                dbRead.GetValue(tFBillsDatabaseFields.strinitdrv_field) & "|" & _
+                                dbRead.GetValue(tFBillsDatabaseFields.strinitmgr_field) & "|" & _
+                                dbRead.GetValue(tFBillsDatabaseFields.intqtyhelp_field) & "|" & _
+                                dbRead.GetValue(tFBillsDatabaseFields.strSignature_Field))
 
             End While
 
