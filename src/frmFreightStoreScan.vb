@@ -68,7 +68,7 @@ Public Class frmFreightStorescan
         End Try
     End Sub
 
-    Private Sub ReaderForm_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmFreight_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs)
         txtHelpers.Text = typG.intQtyHelp
         txtTotalItems.Text = typG.intQtyTotal
         txtFreightBill.Text = typG.strFBill
